@@ -21,7 +21,7 @@ Public Class MainForm
                     Application.Exit()
                 End If
         End Select
-        myRegistry = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\General")
+        myRegistry = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\General")
         ' When ActiveProfile is absent, the label shows "None".
         lblActiveProfile.Text = "Last Activated: " + myRegistry.GetValue("ActiveProfile", "None")
         myRegistry.Close()
@@ -31,19 +31,19 @@ Public Class MainForm
     ''' Runs every time the form regains focus, including after returning from other screens, so
     ''' button names and layout are re-read each time.
     ''' </summary>
-    Private Sub MainForm_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub MainForm_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus, MyBase.Activated
         Try
             ' If a key or value is missing, the exception is swallowed, so buttons before it get
             ' their saved names and the rest keep their current text.
-            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile1")
+            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile1")
             cmdProfile1.Text = myProfilePersonaliser.GetValue("Profile_Name")
-            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile2")
+            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile2")
             cmdProfile2.Text = myProfilePersonaliser.GetValue("Profile_Name")
-            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile3")
+            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile3")
             cmdProfile3.Text = myProfilePersonaliser.GetValue("Profile_Name")
-            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile4")
+            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile4")
             cmdProfile4.Text = myProfilePersonaliser.GetValue("Profile_Name")
-            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile5")
+            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile5")
             cmdProfile5.Text = myProfilePersonaliser.GetValue("Profile_Name")
             myProfilePersonaliser.Close()
         Catch ex As Exception

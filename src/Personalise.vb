@@ -11,19 +11,19 @@ Public Class Personalise
     ''' Reused by every handler, which each reopen it for the profile they need.
     ''' </summary>
     Friend myProfilePersonaliser As RegistryKey
-    Private Sub Personalise_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub Personalise_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus, MyBase.Activated
         cmbProfile.Items.Clear()
         ' Rebuilt on each focus so the list reflects names saved since it was last shown.
-        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile1")
+        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile1")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
 
-        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile2")
+        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile2")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
-        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile3")
+        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile3")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
-        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile4")
+        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile4")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
-        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile5")
+        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile5")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
         myProfilePersonaliser.Close()
         ' Fires SelectedIndexChanged, which loads Profile1 into the fields.
@@ -91,7 +91,7 @@ Public Class Personalise
     Private Sub cmbProfile_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbProfile.SelectedIndexChanged
         txtProfileName.Text = cmbProfile.Text
         ' Combo index i maps to key Profile(i+1), e.g. index 4 opens Profile5.
-        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile" & (cmbProfile.SelectedIndex + 1).ToString)
+        myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile" & (cmbProfile.SelectedIndex + 1).ToString)
         Dim ringFile As FileInfo
         Dim genSound As String
         Try
@@ -138,7 +138,7 @@ Public Class Personalise
         Dim Selection As Integer
         Try
             ' Opened writable because SetValue follows.
-            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile" & (cmbProfile.SelectedIndex + 1).ToString, True)
+            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile" & (cmbProfile.SelectedIndex + 1).ToString, True)
             myProfilePersonaliser.SetValue("Profile_Name", txtProfileName.Text)
             myProfilePersonaliser.SetValue("Ring_Type", cmbRingtype.Text)
             ' Folders are tried in the order Load lists them, so a name in several folders saves

@@ -14,7 +14,7 @@ Public Class Profile
         Try
             ' A missing profile key gives Nothing here, so the first GetValue throws into the
             ' Catch.
-            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\Profile" + ProfileIndex.ToString)
+            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile" + ProfileIndex.ToString)
             Dim myRegistry As Microsoft.Win32.RegistryKey
             'Phone settings - ringtone
             myRegistry = Registry.CurrentUser.OpenSubKey("ControlPanel\Sounds\RingTone0", True)
@@ -58,7 +58,7 @@ Public Class Profile
             System.Media.SystemSounds.Exclamation.Play()
             'Shows that it worked!
             Dim ProfileName As String = myProfilePersonaliser.GetValue("Profile_Name")
-            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("\Software\team.landerio\landerio Profiles\General", True)
+            myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\General", True)
             myProfilePersonaliser.SetValue("ActiveProfile", ProfileName)
             MainForm.lblActiveProfile.Text = "Last Activated: " + ProfileName
             ProfileName = Nothing
