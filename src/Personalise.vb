@@ -177,12 +177,11 @@ Public Class Personalise
             Selection = 0
             ' Played only after every write succeeded.
             System.Media.SystemSounds.Exclamation.Play()
-
+            myProfilePersonaliser.Close()
         Catch ex As Exception
             ' Style 16 shows the critical icon.
             MsgBox("Unable to save", 16, "Error!")
         End Try
-        myProfilePersonaliser.Close()
     End Sub
 
     Private Sub mnuBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBack.Click
