@@ -43,7 +43,7 @@ Partial Class About
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
 		Me.AutoScroll = True
 		Me.ClientSize = New System.Drawing.Size(240, 268)
-		Me.ControlBox = False
+		Me.ControlBox = True
 		Me.Controls.Add(Me.lblAbout)
 		Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
 		Me.Menu = Me.mnuSoft

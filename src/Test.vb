@@ -11,9 +11,9 @@ Public Class Test
     Private Sub cmdNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNormal.Click
         'all sound on
         myRegistry = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("ControlPanel\Volume", True)
-        ' 4294967295 is 0xFFFFFFFF, too large for Integer, so it is passed as a Long.
-        myRegistry.SetValue("Ringer", 4294967295)
-        myRegistry.SetValue("Volume", 4294967295)
+        ' &HFFFFFFFF is the Integer -1, so both are written as the DWORD 0xFFFFFFFF.
+        myRegistry.SetValue("Ringer", &HFFFFFFFF, RegistryValueKind.DWord)
+        myRegistry.SetValue("Volume", &HFFFFFFFF, RegistryValueKind.DWord)
         'sms on
         myRegistry = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("ControlPanel\Sounds\IM_Vibrate", True)
         myRegistry.SetValue("Sound", "*vibrate*")
