@@ -121,11 +121,11 @@ Public Class Personalise
         Catch ex As Exception
 
         End Try
-        ' Missing or unreadable tone values leave -1; show the first tone instead.
-        If cmbRingtone.SelectedIndex = -1 Then
+        ' Missing or unreadable tone values leave -1; show the first tone instead, if there is one.
+        If cmbRingtone.SelectedIndex = -1 And cmbRingtone.Items.Count > 0 Then
             cmbRingtone.SelectedIndex = 0
         End If
-        If cmbSMStone.SelectedIndex = -1 Then
+        If cmbSMStone.SelectedIndex = -1 And cmbSMStone.Items.Count > 0 Then
             cmbSMStone.SelectedIndex = 0
         End If
         If myProfilePersonaliser IsNot Nothing Then

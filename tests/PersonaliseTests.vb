@@ -29,6 +29,13 @@ Public Class PersonaliseTests
         Assert.Equal(7, personalise.cmbRingtype.Items.Count)
         Assert.Equal({"Quiet", "Tune.mp3", "Chime.wav", "Ring once"}, {personalise.txtProfileName.Text, personalise.cmbRingtone.Text, personalise.cmbSMStone.Text, personalise.cmbRingtype.Text})
         Assert.True(personalise.rdbSilent.Checked)
+
+        ' With no tone in the folders, a profile is still shown, with no tone chosen.
+        personalise.cmbRingtone.Items.Clear()
+        personalise.cmbSMStone.Items.Clear()
+        personalise.cmbProfile.SelectedIndex = 2
+        Assert.Equal("Work", personalise.txtProfileName.Text)
+        Assert.Equal({-1, -1}, {personalise.cmbRingtone.SelectedIndex, personalise.cmbSMStone.SelectedIndex})
     End Sub
 
     <Fact>
