@@ -16,13 +16,17 @@ Public Class Personalise
         ' Rebuilt on each focus so the list reflects names saved since it was last shown.
         myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile1")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
+        myProfilePersonaliser.Close()
 
         myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile2")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
+        myProfilePersonaliser.Close()
         myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile3")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
+        myProfilePersonaliser.Close()
         myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile4")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
+        myProfilePersonaliser.Close()
         myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\Profile5")
         cmbProfile.Items.Add(myProfilePersonaliser.GetValue("Profile_Name"))
         myProfilePersonaliser.Close()
@@ -170,6 +174,7 @@ Public Class Personalise
             Else
                 myProfilePersonaliser.SetValue("General_Sound", "Normal")
             End If
+            myProfilePersonaliser.Close()
             Selection = cmbProfile.SelectedIndex
             ' Keeps the list in step with the new name; reselecting keeps the entry shown.
             cmbProfile.Items(Selection) = txtProfileName.Text
@@ -177,7 +182,6 @@ Public Class Personalise
             Selection = 0
             ' Played only after every write succeeded.
             System.Media.SystemSounds.Exclamation.Play()
-            myProfilePersonaliser.Close()
         Catch ex As Exception
             ' Style 16 shows the critical icon.
             MsgBox("Unable to save", 16, "Error!")

@@ -38,6 +38,7 @@ Public Class Profile
                 Case Else
                     myRegistry.SetValue("Script", "apw3r")
             End Select
+            myRegistry.Close()
             'Messaging - SMS tone
             myRegistry = Registry.CurrentUser.OpenSubKey("ControlPanel\Notifications\{A877D65B-239C-47a7-9304-0D347F580408}", True)
 
@@ -58,6 +59,7 @@ Public Class Profile
             System.Media.SystemSounds.Exclamation.Play()
             'Shows that it worked!
             Dim ProfileName As String = myProfilePersonaliser.GetValue("Profile_Name")
+            myProfilePersonaliser.Close()
             myProfilePersonaliser = Registry.CurrentUser.OpenSubKey("Software\team.landerio\landerio Profiles\General", True)
             myProfilePersonaliser.SetValue("ActiveProfile", ProfileName)
             MainForm.lblActiveProfile.Text = "Last Activated: " + ProfileName
