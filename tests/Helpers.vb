@@ -6,6 +6,7 @@ Public MustInherit Class ProgramTests
     Implements IDisposable
 
     Protected Const Profiles As String = "Software\team.landerio\landerio Profiles\"
+    Protected Shared ReadOnly Names As String() = {"Home", "Quiet", "Work", "Car", "Night"}
 
     ''' <summary>Calls a form's event handler by name, as its event would.</summary>
     Protected Shared Sub Raise(ByVal target As Object, ByVal handler As String)

@@ -1,8 +1,6 @@
 Public Class MainScreenTests
     Inherits ProgramTests
 
-    Private Shared ReadOnly Names As String() = {"Home", "Quiet", "Work", "Car", "Night"}
-
     Private Shared Sub NameProfiles()
         For index As Integer = 1 To 5
             Key(Profiles & "Profile" & index).SetValue("Profile_Name", Names(index - 1))

@@ -1,8 +1,6 @@
 Public Class PersonaliseTests
     Inherits ProgramTests
 
-    Private Shared ReadOnly Names As String() = {"Home", "Quiet", "Work", "Car", "Night"}
-
     ''' <summary>Writes the five profiles and brings the Personalise screen up with them.</summary>
     Private Shared Function ShowPersonalise() As ralneNex.Personalise
         For index As Integer = 1 To 5
