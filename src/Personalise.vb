@@ -183,8 +183,7 @@ Public Class Personalise
             ' Played only after every write succeeded.
             System.Media.SystemSounds.Exclamation.Play()
         Catch ex As Exception
-            ' Style 16 shows the critical icon.
-            MsgBox("Unable to save", 16, "Error!")
+            MsgBox("Unable to save", MsgBoxStyle.Critical, "Error!")
         End Try
     End Sub
 
