@@ -101,10 +101,10 @@ Public Class Personalise
         Try
             ' Items hold bare file names, so only the name of the stored path is matched.
             ringFile = New FileInfo(myProfilePersonaliser.GetValue("Phone_Ring"))
-            cmbRingtone.SelectedIndex = cmbRingtone.Items.IndexOf(ringFile.Name.ToString)
+            cmbRingtone.SelectedIndex = cmbRingtone.Items.IndexOf(ringFile.Name)
 
             ringFile = New FileInfo(myProfilePersonaliser.GetValue("SMS_Tone"))
-            cmbSMStone.SelectedIndex = cmbSMStone.Items.IndexOf(ringFile.Name.ToString)
+            cmbSMStone.SelectedIndex = cmbSMStone.Items.IndexOf(ringFile.Name)
             ringFile = Nothing
 
             ' An unknown Ring_Type leaves no ring type selected.
@@ -147,22 +147,22 @@ Public Class Personalise
             myProfilePersonaliser.SetValue("Ring_Type", cmbRingtype.Text)
             ' Folders are tried in the order Load lists them, so a name in several folders saves
             ' the first path.
-            If File.Exists("\Windows\" & cmbRingtone.Text.ToString) Then
-                myProfilePersonaliser.SetValue("Phone_Ring", "\Windows\" & cmbRingtone.Text.ToString)
-            ElseIf File.Exists("\Windows\Rings\" & cmbRingtone.Text.ToString) Then
-                myProfilePersonaliser.SetValue("Phone_Ring", "\Windows\Rings\" & cmbRingtone.Text.ToString)
-            ElseIf File.Exists("\My documents\My Ringtones\" & cmbRingtone.Text.ToString) Then
-                myProfilePersonaliser.SetValue("Phone_Ring", "\My documents\My Ringtones\" & cmbRingtone.Text.ToString)
+            If File.Exists("\Windows\" & cmbRingtone.Text) Then
+                myProfilePersonaliser.SetValue("Phone_Ring", "\Windows\" & cmbRingtone.Text)
+            ElseIf File.Exists("\Windows\Rings\" & cmbRingtone.Text) Then
+                myProfilePersonaliser.SetValue("Phone_Ring", "\Windows\Rings\" & cmbRingtone.Text)
+            ElseIf File.Exists("\My documents\My Ringtones\" & cmbRingtone.Text) Then
+                myProfilePersonaliser.SetValue("Phone_Ring", "\My documents\My Ringtones\" & cmbRingtone.Text)
             Else
                 ' The old Phone_Ring value stays and saving continues.
                 MsgBox("Could not save Ringtone!")
             End If
-            If File.Exists("\Windows\" & cmbSMStone.Text.ToString) Then
-                myProfilePersonaliser.SetValue("SMS_Tone", "\Windows\" & cmbSMStone.Text.ToString)
-            ElseIf File.Exists("\Windows\Rings\" & cmbSMStone.Text.ToString) Then
-                myProfilePersonaliser.SetValue("SMS_Tone", "\Windows\Rings\" & cmbSMStone.Text.ToString)
-            ElseIf File.Exists("\My documents\My Ringtones\" & cmbSMStone.Text.ToString) Then
-                myProfilePersonaliser.SetValue("SMS_Tone", "\My documents\My Ringtones\" & cmbSMStone.Text.ToString)
+            If File.Exists("\Windows\" & cmbSMStone.Text) Then
+                myProfilePersonaliser.SetValue("SMS_Tone", "\Windows\" & cmbSMStone.Text)
+            ElseIf File.Exists("\Windows\Rings\" & cmbSMStone.Text) Then
+                myProfilePersonaliser.SetValue("SMS_Tone", "\Windows\Rings\" & cmbSMStone.Text)
+            ElseIf File.Exists("\My documents\My Ringtones\" & cmbSMStone.Text) Then
+                myProfilePersonaliser.SetValue("SMS_Tone", "\My documents\My Ringtones\" & cmbSMStone.Text)
             Else
                 MsgBox("Could not save SMS tone!")
             End If
